@@ -1,0 +1,326 @@
+Option Explicit On
+Option Infer Off
+
+Module ExtensionModul
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function MinimumInteger(ByRef Value As Integer, ByVal Min As Integer) As Integer
+        If Value < Min Then
+            Return Min
+        Else
+            Return Value
+        End If
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function MaximumInteger(ByRef Value As Integer, ByVal Max As Integer) As Integer
+        If Value > Max Then
+            Return Max
+        Else
+            Return Value
+        End If
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function BetweenInteger(ByRef Value As Integer, ByRef Min As Integer, ByVal Max As Integer) As Integer
+        If Value >= Min AndAlso Value <= Max Then
+            Return Value
+        ElseIf Value < Min Then
+            Return Min
+        ElseIf Value > Max Then
+            Return Max
+        End If
+        Return 0
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUInteger(ByVal Value As Integer) As UInteger
+        Return CUInt(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDecimal(ByVal Value As Integer) As Decimal
+        Return CDec(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDouble(ByVal Value As Integer) As Double
+        Return CDbl(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSingle(ByVal Value As Integer) As Single
+        Return CSng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSByte(ByVal Value As Integer) As SByte
+        Return CSByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToByte(ByVal Value As Integer) As Byte
+        Return CByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToShort(ByVal Value As Integer) As Short
+        Return CShort(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUShort(ByVal Value As Integer) As UShort
+        Return CUShort(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToLong(ByVal Value As Integer) As Long
+        Return CLng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToULong(ByVal Value As Integer) As ULong
+        Return CULng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUInteger(ByVal Value As Double) As UInteger
+        Return CUInt(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDecimal(ByVal Value As Double) As Decimal
+        Return CDec(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToInteger(ByVal Value As Double) As Integer
+        Return CInt(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSingle(ByVal Value As Double) As Single
+        Return CSng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSByte(ByVal Value As Double) As SByte
+        Return CSByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToByte(ByVal Value As Double) As Byte
+        Return CByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToShort(ByVal Value As Double) As Short
+        Return CShort(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUShort(ByVal Value As Double) As UShort
+        Return CUShort(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToLong(ByVal Value As Double) As Long
+        Return CLng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToULong(ByVal Value As Double) As ULong
+        Return CULng(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUInteger(ByVal Value As Decimal) As UInteger
+        Return Convert.ToUInt32(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDouble(ByVal Value As Decimal) As Double
+        Return Convert.ToDouble(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToInteger(ByVal Value As Decimal) As Integer
+        Return Convert.ToInt32(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSingle(ByVal Value As Decimal) As Single
+        Return Convert.ToSingle(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSByte(ByVal Value As Decimal) As SByte
+        Return Convert.ToSByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToByte(ByVal Value As Decimal) As Byte
+        Return Convert.ToByte(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToShort(ByVal Value As Decimal) As Short
+        Return Convert.ToInt16(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUShort(ByVal Value As Decimal) As UShort
+        Return Convert.ToUInt16(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToLong(ByVal Value As Decimal) As Long
+        Return Convert.ToInt64(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToULong(ByVal Value As Decimal) As ULong
+        Return Convert.ToUInt64(Value)
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToInteger(ByVal Value As String) As Integer
+        Dim Result As Integer
+        If Integer.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUInteger(ByVal Value As String) As UInteger
+        Dim Result As UInteger
+        If UInteger.TryParse(Value, Result) = False Then
+            Return 0
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDecimal(ByVal Value As String) As Decimal
+        Dim Result As Decimal
+        If Decimal.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToDouble(ByVal Value As String) As Double
+        Dim Result As Double
+        If Double.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSingle(ByVal Value As String) As Single
+        Dim Result As Single
+        If Single.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToSByte(ByVal Value As String) As SByte
+        Dim Result As SByte
+        If SByte.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToByte(ByVal Value As String) As Byte
+        Dim Result As Byte
+        If Byte.TryParse(Value, Result) = False Then
+            Return 0
+        End If
+        Return Result
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToShort(ByVal Value As String) As Short
+        Dim Result As Short
+        If Short.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToUShort(ByVal Value As String) As UShort
+        Dim Result As UShort
+        If UShort.TryParse(Value, Result) = False Then
+            Return 0
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToLong(ByVal Value As String) As Long
+        Dim Result As Long
+        If Long.TryParse(Value, Result) = False Then
+            Return -1
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToULong(ByVal Value As String) As ULong
+        Dim Result As ULong
+        If ULong.TryParse(Value, Result) = False Then
+            Return 0
+        End If
+        Return Result
+    End Function
+
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function ToChar(ByVal Value As String) As Char
+        Dim Result As Char
+        If Char.TryParse(Value, Result) = False Then
+            Return " "C
+        End If
+        Return Result
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function getFileName(ByVal Value As String, ByVal Extensions As Boolean) As String
+        Dim Fname As String = Value.Split("\").Last
+        Dim NameList As List(Of String) = New List(Of String)
+        Select Case Extensions
+            Case True
+                Return Fname
+            Case False
+                For Each f As String In Fname.Split(".")
+                    NameList.Add(f)
+                Next
+                Fname = ""
+                For i As Integer = 0 To NameList.Count - 2
+                    Fname = Fname & NameList.Item(i) & "."
+                Next
+                Return Fname.TrimEnd(".")
+        End Select
+    End Function
+
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function getFileExtension(ByVal Value As String) As String
+        Return "."+Value.Split(".").Last
+    End Function
+
+End Module
