@@ -43,8 +43,21 @@ Public Class frm_MainView
         'Set the List sort to Ascending
         bs_Categorys.Sort = "CategoryName" & " ASC"
         ' The sort stays set on the binding sources, so it survives every later reload.
-        bs_Categorys_Notes.Sort = "NoteName" & " ASC"
+        bs_Categorys_PositionChanged(bs_Categorys, EventArgs.Empty)
 
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono the note list loses its relation while the form initializes, is not told when the
+    ''' category list gets its first row, and takes the note sort only while a category is selected,
+    ''' so it is pointed at the selected category here (EndInit rebuilds its list).
+    ''' </summary>
+    Private Sub bs_Categorys_PositionChanged(sender As Object, e As EventArgs) Handles bs_Categorys.PositionChanged
+        If bs_Categorys.Position >= 0 Then
+            bs_Categorys_Notes.DataMember = "rel_Cat_Note"
+            CType(bs_Categorys_Notes, ISupportInitialize).EndInit()
+            bs_Categorys_Notes.Sort = "NoteName" & " ASC"
+        End If
     End Sub
 
     Private Sub Form_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
