@@ -323,4 +323,39 @@ Module ExtensionModul
         Return "."+Value.Split(".").Last
     End Function
 
+    ''' <summary>
+    ''' Adds a new item and makes it current, as AddNew does in Windows Forms; Mono's AddNew leaves
+    ''' the position where it was.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Function AddNewCurrent(ByVal Source As BindingSource) As Object
+        Dim Item As Object = Source.AddNew()
+        Source.Position = Source.IndexOf(Item)
+        Return Item
+    End Function
+
+    ''' <summary>
+    ''' Writes the values of the bound controls into the current item, then ends its edit, as
+    ''' EndEdit does in Windows Forms; Mono's EndEdit leaves the controls' values out.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Sub EndEditPulled(ByVal Source As BindingSource)
+        For Each Bound As Binding In Source.CurrencyManager.Bindings
+            Bound.WriteValue()
+        Next
+        Source.EndEdit()
+    End Sub
+
+    ''' <summary>
+    ''' Lets each control with a ContextMenuStrip show it on a right-click: Mono gives every TextBox a
+    ''' built-in ContextMenu, which it shows instead.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Sub UseContextMenuStrips(ByVal Parent As Control)
+        For Each Child As Control In Parent.Controls
+            If Child.ContextMenuStrip IsNot Nothing Then Child.ContextMenu = Nothing
+            Child.UseContextMenuStrips()
+        Next
+    End Sub
+
 End Module

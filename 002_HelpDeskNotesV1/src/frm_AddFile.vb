@@ -8,6 +8,7 @@ Public Class frm_AddFile
         'To reduce flickering
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
     End Sub
 
     Private Sub btn_Browse_Click(sender As Object, e As EventArgs) Handles btn_Browse.Click
@@ -65,7 +66,7 @@ Public Class frm_AddFile
             txtb_FilePath.Text = PathWithOutExtension & "(" & i & ")" & txtb_FilePath.Text.getFileExtension
         End If
 
-        bs_Files.EndEdit()
+        bs_Files.EndEditPulled()
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Validate()

@@ -20,6 +20,7 @@ Public Class frm_AddLink
         ' Reduce flickering when resizing
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
     End Sub
 
     ''' <summary>
@@ -27,7 +28,7 @@ Public Class frm_AddLink
     ''' </summary>
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         ' Make sure to save the data to the Links table
-        bs_Links.EndEdit()
+        bs_Links.EndEditPulled()
         ' Return that a save was done
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Validate()

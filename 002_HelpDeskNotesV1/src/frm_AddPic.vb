@@ -3,6 +3,7 @@ Public Class frm_AddPic
     Private Sub Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
     End Sub
 
     Private Sub btn_Browse_Click(sender As Object, e As EventArgs) Handles btn_Browse.Click
@@ -80,7 +81,7 @@ Public Class frm_AddPic
         '
         'Speichere alle erfassten Daten
         '
-        bs_Pictures.EndEdit()
+        bs_Pictures.EndEditPulled()
         '
         DialogResult = Windows.Forms.DialogResult.OK
         '

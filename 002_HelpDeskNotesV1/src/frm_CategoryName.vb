@@ -9,6 +9,7 @@ Public Class frm_CategoryName
     Private Sub Form_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         UpdateStyles()
+        UseContextMenuStrips()
     End Sub
 
     '-------------------------------------------------------------------------------------------
@@ -19,7 +20,7 @@ Public Class frm_CategoryName
         Try
             ' The edit is committed before closing, so the caller sees the finished row once OK
             ' comes back.
-            bs_Categorys.EndEdit()
+            bs_Categorys.EndEditPulled()
             Me.Validate()
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()

@@ -13,6 +13,7 @@ Public Class frm_ChoosePath
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         'updates the Style of the Form
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
     End Sub
 
     ''' <summary>Saves a new db_Path if a newPath is choosen by the user.</summary>

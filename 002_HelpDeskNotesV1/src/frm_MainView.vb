@@ -29,6 +29,7 @@ Public Class frm_MainView
         'DoubleBuffering
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
 
         'Read DB is Path is written, choose Path if not
         If My.Settings.db_rootPath = "" Then
@@ -165,7 +166,7 @@ Public Class frm_MainView
         Try
             Dim CategoryCreationWindow As New frm_CategoryName
             'AddNew Category
-            CategoryCreationWindow.bs_Categorys.DataSource = bs_Categorys.AddNew
+            CategoryCreationWindow.bs_Categorys.DataSource = bs_Categorys.AddNewCurrent
             Dim adddialog As DialogResult = CategoryCreationWindow.ShowDialog(Me)
 
             If adddialog = Windows.Forms.DialogResult.OK Then
@@ -220,7 +221,7 @@ Public Class frm_MainView
         Try
             Dim NoteCreationWindow As New frm_NoteCreationEdition
             'AddNew Note
-            NoteCreationWindow.bs_Categorys_Notes.DataSource = bs_Categorys_Notes.AddNew
+            NoteCreationWindow.bs_Categorys_Notes.DataSource = bs_Categorys_Notes.AddNewCurrent
             Dim createnotedialog As DialogResult = NoteCreationWindow.ShowDialog(Me)
 
             If createnotedialog = Windows.Forms.DialogResult.OK Then

@@ -23,12 +23,13 @@ Public Class frm_NoteCreationEdition
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
+        Me.UseContextMenuStrips()
         txtb_NoteName.Focus()
     End Sub
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         ' Pending edits are committed to the note row before the dialog reports OK, so the caller
         ' sees the final name and text.
-        bs_Categorys_Notes.EndEdit()
+        bs_Categorys_Notes.EndEditPulled()
         DialogResult = Windows.Forms.DialogResult.OK
         Validate()
         Me.Close()
@@ -70,12 +71,12 @@ Public Class frm_NoteCreationEdition
         Dim fm As New frm_AddPic
         ' The note row is committed first so the new picture row below is created under a
         ' committed parent row.
-        bs_Categorys_Notes.EndEdit()
+        bs_Categorys_Notes.EndEditPulled()
         Me.Validate()
-        ' AddNew returns the new row's DataRowView and makes it Current, so the sub-form edits
+        ' AddNewCurrent returns the new row's DataRowView and makes it Current, so the sub-form edits
         ' that row directly and RemoveCurrent on Cancel removes exactly it. Any result other than
         ' Cancel keeps the row.
-        fm.bs_Pictures.DataSource = bs_Pictures.AddNew()
+        fm.bs_Pictures.DataSource = bs_Pictures.AddNewCurrent()
         dialog = fm.ShowDialog(Me)
         If dialog = Windows.Forms.DialogResult.Cancel Then
             bs_Pictures.RemoveCurrent()
@@ -125,9 +126,9 @@ Public Class frm_NoteCreationEdition
     Private Sub btn_AddFile_Click(sender As Object, e As EventArgs) Handles btn_AddFile.Click
         Dim dialog As DialogResult
         Dim fm As New frm_AddFile
-        bs_Categorys_Notes.EndEdit()
+        bs_Categorys_Notes.EndEditPulled()
         Me.Validate()
-        fm.bs_Files.DataSource = bs_Files.AddNew()
+        fm.bs_Files.DataSource = bs_Files.AddNewCurrent()
         dialog = fm.ShowDialog(Me)
         If dialog = Windows.Forms.DialogResult.Cancel Then
             bs_Files.RemoveCurrent()
@@ -161,9 +162,9 @@ Public Class frm_NoteCreationEdition
     Private Sub btn_AddLink_Click(sender As Object, e As EventArgs) Handles btn_AddLink.Click
         Dim dialog As DialogResult
         Dim fm As New frm_AddLink
-        bs_Categorys_Notes.EndEdit()
+        bs_Categorys_Notes.EndEditPulled()
         Me.Validate()
-        fm.bs_Links.DataSource = bs_Links.AddNew
+        fm.bs_Links.DataSource = bs_Links.AddNewCurrent
         dialog = fm.ShowDialog(Me)
         If dialog = Windows.Forms.DialogResult.Cancel Then
             bs_Links.RemoveCurrent()

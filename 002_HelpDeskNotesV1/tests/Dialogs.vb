@@ -87,3 +87,12 @@ Public Module Dialogs
         Return ds
     End Function
 End Module
+
+Public Module Mouse
+    ''' <summary>Opens the control's context menu from the control, as a right-click does.</summary>
+    Public Sub RightClick(control As Control)
+        Dim menu = control.ContextMenuStrip
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {control})
+        menu.Show(control, Point.Empty)
+    End Sub
+End Module

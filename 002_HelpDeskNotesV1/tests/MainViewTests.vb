@@ -1,0 +1,237 @@
+Public Class MainViewTests
+
+    Private Shared Function Open(Optional xml As String = TwoCategories) As frm_MainView
+        NewFolder(xml)
+        Dim main As New frm_MainView
+        Answer(Sub() main.Show())
+        Return main
+    End Function
+
+    Private Shared Function AllowEdit(main As frm_MainView) As frm_MainView
+        Answer(Sub() main.tsmi_AllowEdit.PerformClick())
+        Return main
+    End Function
+
+    Private Shared Function Names(folder As String, table As String, column As String) As String()
+        Return Written(folder).Tables(table).Select("", column).Select(Function(r) r(column).ToString()).ToArray()
+    End Function
+
+    Private Shared ReadOnly Property Folder As String
+        Get
+            Return HelpDesk_Notes_V1.My.MySettings.Default.db_rootPath
+        End Get
+    End Property
+
+    <Fact>
+    Public Sub ChangePath_LoadsTheChosenFolderOrKeepsTheOldOne()
+        Dim main = Open()
+        Dim other = NewFolder("<ds_HelpDeskNotes><dt_Categorys><CategoryID>1</CategoryID><CategoryName>Other</CategoryName></dt_Categorys></ds_HelpDeskNotes>")
+        Dim old = Path.Combine(Path.GetDirectoryName(other), "hdn-old")
+        HelpDesk_Notes_V1.My.MySettings.Default.db_rootPath = old
+
+        Answer(Sub() main.tsmi_Change_Path.PerformClick(),
+               Fill(Of frm_ChoosePath)(Sub(d) Assert.Equal(old, d.txtb_choosenPath.Text), Function(d) d.btn_Cancel), Ok)
+        Assert.StartsWith("No new Path was choosen, still using:", Messages(0))
+        Assert.Equal(old, Folder)
+
+        Answer(Sub() main.tsmi_Change_Path.PerformClick(),
+               Fill(Of frm_ChoosePath)(Sub(d) d.txtb_choosenPath.Text = other, Function(d) d.btn_Save), Ok)
+        Assert.Equal(other, Folder)
+        Assert.True(Directory.Exists(Path.Combine(other, "Additional", "Files")))
+        Assert.Equal({"Other"}, Shown(main.lstb_Categorys))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChoosePath_SavesOnlyAnExistingOtherFolder()
+        Dim current = NewFolder()
+        Dim dialog As New frm_ChoosePath
+        dialog.txtb_choosenPath.Text = current
+        Assert.False(dialog.btn_Save.Enabled)
+        dialog.txtb_choosenPath.Text = Path.Combine(current, "missing")
+        Assert.False(dialog.btn_Save.Enabled)
+        dialog.txtb_choosenPath.Text = Path.GetTempPath()
+        Assert.True(dialog.btn_Save.Enabled)
+        dialog.txtb_choosenPath.Text = ""
+        Assert.False(dialog.btn_Save.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_WithNoFolderSaysSoAndCloses()
+        HelpDesk_Notes_V1.My.MySettings.Default.db_rootPath = ""
+        Dim main As New frm_MainView
+        Answer(Sub() main.Show(), Fill(Of frm_ChoosePath)(Sub(d) d.txtb_choosenPath.Text = "", Function(d) d.btn_Cancel), Ok)
+        Assert.StartsWith("No Path was choosen.", Messages(0))
+        Assert.True(main.IsDisposed OrElse Not main.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AllowEdit_LocksTheFolderAndDisableEditUnlocksIt()
+        Dim main = Open()
+        Dim lock = Path.Combine(Folder, "working.txt")
+        AllowEdit(main)
+        Assert.True(File.Exists(lock))
+        Assert.True(main.tsmi_Edit_Entrys.Visible)
+        Assert.Equal("Disable Edit", main.tsmi_AllowEdit.Text)
+
+        Answer(Sub() main.tsmi_AllowEdit.PerformClick())
+        Assert.False(File.Exists(lock))
+        Assert.False(main.tsmi_Edit_Entrys.Visible)
+        Assert.Equal("Allow Edit", main.tsmi_AllowEdit.Text)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AllowEdit_IsRefusedWhileSomeoneElseWorks()
+        Dim main = Open()
+        File.WriteAllText(Path.Combine(Folder, "working.txt"), "")
+        Answer(Sub() main.tsmi_AllowEdit.PerformClick(), Ok)
+        Assert.Equal({"Someone is already working on the Database"}, Messages)
+        Assert.False(main.tsmi_Edit_Entrys.Visible)
+        Assert.Equal("Allow Edit", main.tsmi_AllowEdit.Text)
+        main.Close()
+        Assert.False(File.Exists(Path.Combine(Folder, "working.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub Close_WritesOnlyAfterEditWasAllowed()
+        Dim main = Open()
+        Dim file = Path.Combine(Folder, "hpdb.xml")
+        IO.File.WriteAllText(file, TwoCategories.Replace("Printers", "Changed elsewhere"))
+        main.Close()
+        Assert.Contains("Changed elsewhere", IO.File.ReadAllText(file))
+
+        main = AllowEdit(Open())
+        IO.File.WriteAllText(Path.Combine(Folder, "hpdb.xml"), TwoCategories.Replace("Printers", "Changed elsewhere"))
+        main.Close()
+        Assert.Equal({"Accounts", "Printers"}, Names(Folder, "dt_Categorys", "CategoryName"))
+    End Sub
+
+    <Fact>
+    Public Sub Categories_AreAddedEditedAndDeletedWithTheirNotes()
+        Dim main = AllowEdit(Open())
+        Answer(Sub() main.tsmi_Add_Category.PerformClick(),
+               Fill(Of frm_CategoryName)(Sub(d) d.txtb_CategoryName.Text = "Network", Function(d) d.btn_Save))
+        Assert.Equal({"Accounts", "Network", "Printers"}, Names(Folder, "dt_Categorys", "CategoryName"))
+
+        Answer(Sub() main.tsmi_Add_Category.PerformClick(),
+               Fill(Of frm_CategoryName)(Sub(d) d.txtb_CategoryName.Text = "Dropped", Function(d) d.btn_Cancel))
+        Assert.Equal(3, Written(Folder).Tables("dt_Categorys").Rows.Count)
+
+        main.lstb_Categorys.SelectedIndex = 2
+        Answer(Sub() main.tsmi_Edit_Category.PerformClick(),
+               Fill(Of frm_CategoryName)(Sub(d)
+                                             Assert.Equal("Printers", d.txtb_CategoryName.Text)
+                                             d.txtb_CategoryName.Text = "Printing"
+                                         End Sub, Function(d) d.btn_Save))
+        Assert.Equal({"Accounts", "Network", "Printing"}, Names(Folder, "dt_Categorys", "CategoryName"))
+
+        main.lstb_Categorys.SelectedIndex = 0
+        Answer(Sub() main.tsmi_DeleteCategory.PerformClick())
+        Assert.Equal({"Network", "Printing"}, Names(Folder, "dt_Categorys", "CategoryName"))
+        Assert.Equal({"Paper jam"}, Names(Folder, "dt_Notes", "NoteName"))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CategoryName_SavesOnlyWithAName()
+        Dim dialog As New frm_CategoryName
+        dialog.txtb_CategoryName.Text = "x"
+        Assert.True(dialog.btn_Save.Enabled)
+        dialog.txtb_CategoryName.Text = ""
+        Assert.False(dialog.btn_Save.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Notes_AreAddedToTheSelectedCategoryEditedAndDeleted()
+        Dim main = AllowEdit(Open())
+        main.lstb_Categorys.SelectedIndex = 1
+        Answer(Sub() main.tsmi_Add_Note.PerformClick(),
+               Fill(Of frm_NoteCreationEdition)(Sub(d)
+                                                    Assert.False(d.btn_Save.Enabled)
+                                                    d.txtb_NoteName.Text = "Toner"
+                                                    Assert.True(d.btn_AddPicture.Enabled)
+                                                    d.rtb_NoteText.Text = "Shake it."
+                                                End Sub, Function(d) d.btn_Save))
+        Dim toner = Written(Folder).Tables("dt_Notes").Select("NoteName = 'Toner'").Single()
+        Assert.Equal("Shake it.", toner("NoteText"))
+        Assert.Equal(1, toner("CategoryID"))
+        Assert.Equal({"Paper jam", "Toner"}, Shown(main.lstb_Categorys_Notes))
+
+        main.lstb_Categorys_Notes.SelectedIndex = 1
+        Answer(Sub() main.tsmi_Edit_Note.PerformClick(),
+               Fill(Of frm_NoteCreationEdition)(Sub(d) d.txtb_NoteName.Text = "Toner low", Function(d) d.btn_Save))
+        Assert.Equal({"Lock account", "Paper jam", "Reset password", "Toner low"}, Names(Folder, "dt_Notes", "NoteName"))
+
+        main.lstb_Categorys_Notes.SelectedIndex = 0
+        Answer(Sub() main.tsmi_Delete_Note.PerformClick())
+        Assert.Equal({"Lock account", "Reset password", "Toner low"}, Names(Folder, "dt_Notes", "NoteName"))
+
+        Answer(Sub() main.tsmi_Delete_Note.PerformClick())
+        Answer(Sub() main.tsmi_Edit_Note.PerformClick(), Ok)
+        Assert.Equal({"No entry available"}, Messages)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Refresh_ReadsTheFileAgainAndKeepsTheSelection()
+        Dim main = Open()
+        main.lstb_Categorys.SelectedIndex = 0
+        main.lstb_Categorys_Notes.SelectedIndex = 1
+        File.WriteAllText(Path.Combine(Folder, "hpdb.xml"), TwoCategories.Replace("Open the admin page.", "Use the new portal."))
+        Answer(Sub() main.tsmi_RefreshDB.PerformClick())
+        Assert.Equal("Reset password", main.lbl_NoteName.Text)
+        Assert.Equal("Use the new portal.", main.rtb_NoteText.Text)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Filters_KeepNamesContainingTheTextLiterally()
+        Dim main = Open(TwoCategories.Replace("Printers", "50% [off] *'s"))
+        main.txtb_CategoryFilter.Text = "%"
+        Assert.Equal({"50% [off] *'s"}, Shown(main.lstb_Categorys))
+        main.txtb_CategoryFilter.Text = "[off] *'"
+        Assert.Equal({"50% [off] *'s"}, Shown(main.lstb_Categorys))
+        main.txtb_CategoryFilter.Text = "ount"
+        Assert.Equal({"Accounts"}, Shown(main.lstb_Categorys))
+        main.txtb_NoteFilter.Text = "pass"
+        Assert.Equal({"Reset password"}, Shown(main.lstb_Categorys_Notes))
+        main.txtb_CategoryFilter.Text = ""
+        main.txtb_NoteFilter.Text = ""
+        Assert.Equal(2, main.lstb_Categorys.Items.Count)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CopyPaste_CopiesTheSelectionAndPastesOverIt()
+        Dim main = Open()
+        main.txtb_CategoryFilter.Text = "Acc"
+        main.txtb_CategoryFilter.SelectAll()
+        RightClick(main.txtb_CategoryFilter)
+        main.ctsmi_Copy.PerformClick()
+        Assert.Equal("Acc", Clipboard.GetText())
+
+        RightClick(main.txtb_NoteFilter)
+        Assert.True(main.ctsmi_Paste.Available)
+        main.txtb_NoteFilter.Text = "xy"
+        main.txtb_NoteFilter.Select(1, 0)
+        main.ctsmi_Paste.PerformClick()
+        Assert.Equal("xAccy", main.txtb_NoteFilter.Text)
+
+        RightClick(main.rtb_NoteText)
+        Assert.False(main.ctsmi_Paste.Available)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WindowSize_IsKeptForTheNextStart()
+        Dim main = Open()
+        main.Size = New Size(700, 400)
+        GetType(Form).GetMethod("OnResizeEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {EventArgs.Empty})
+        main.Close()
+        Dim again As New frm_MainView
+        Answer(Sub() again.Show())
+        Assert.Equal(New Size(700, 400), again.Size)
+        again.Close()
+    End Sub
+End Class
