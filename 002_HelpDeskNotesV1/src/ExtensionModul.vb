@@ -301,7 +301,8 @@ Module ExtensionModul
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Function getFileName(ByVal Value As String, ByVal Extensions As Boolean) As String
-        Dim Fname As String = Value.Split("\").Last
+        ' Paths from Mono's file dialogs are split at "/".
+        Dim Fname As String = Value.Split("\"c, "/"c).Last
         Dim NameList As List(Of String) = New List(Of String)
         Select Case Extensions
             Case True
@@ -344,6 +345,16 @@ Module ExtensionModul
             Bound.WriteValue()
         Next
         Source.EndEdit()
+    End Sub
+
+    ''' <summary>
+    ''' Binds the list to the child rows, through the relation, of the parent's current row. Under
+    ''' Mono a BindingSource loses a relation DataMember while its form initializes, and shows no
+    ''' relations on a single DataRowView.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Sub BindChildRows(ByVal Source As BindingSource, ByVal Parent As BindingSource, ByVal Relation As String)
+        Source.DataSource = CType(Parent.Current, DataRowView).CreateChildView(Relation)
     End Sub
 
     ''' <summary>

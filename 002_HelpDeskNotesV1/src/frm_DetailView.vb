@@ -8,6 +8,9 @@ Public Class frm_DetailView
             True)
         ' SetStyle changes apply only after UpdateStyles.
         Me.UpdateStyles()
+        bs_Pictures.BindChildRows(bs_Categorys_Notes, "rel_Note_Pic")
+        bs_Files.BindChildRows(bs_Categorys_Notes, "rel_Note_File")
+        bs_Links.BindChildRows(bs_Categorys_Notes, "rel_Note_Link")
     End Sub
 
     'Open the Image relating to the current Picture as a new Form.
@@ -23,7 +26,7 @@ Public Class frm_DetailView
             Dim ViewSingle As New frm_PicView
             ' The viewer gets the single current row view, not the whole list.
             ViewSingle.bs_Pictures.DataSource = bs_Pictures.Current
-            Dim Bitmap As Image = Image.FromFile(CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath").ToString)
+            Dim Bitmap As Image = Image.FromFile(CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
             ViewSingle.Height = Bitmap.Height.MaximumInteger(720)
             ViewSingle.Width = Bitmap.Width.MaximumInteger(960)
             ' Image.FromFile keeps the file locked until the image is disposed, so the bitmap is
@@ -93,7 +96,7 @@ Public Class frm_DetailView
                     Try
                         ' The "/select," switch makes Explorer open the containing folder with the
                         ' item highlighted.
-                        Process.Start("explorer.exe", "/select," & ComboPic.ToString)
+                        Process.Start("explorer.exe", "/select," & ComboPic.ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If
@@ -102,7 +105,7 @@ Public Class frm_DetailView
                 If bs_Files.Count > 0 Then
                     Dim ComboFile = CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow).Item("FilePath")
                     Try
-                        Process.Start("explorer.exe", "/select," & ComboFile.ToString)
+                        Process.Start("explorer.exe", "/select," & ComboFile.ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If

@@ -24,6 +24,9 @@ Public Class frm_NoteCreationEdition
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Me.UseContextMenuStrips()
+        bs_Pictures.BindChildRows(bs_Categorys_Notes, "rel_Note_Pic")
+        bs_Files.BindChildRows(bs_Categorys_Notes, "rel_Note_File")
+        bs_Links.BindChildRows(bs_Categorys_Notes, "rel_Note_Link")
         txtb_NoteName.Focus()
     End Sub
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
@@ -107,7 +110,7 @@ Public Class frm_NoteCreationEdition
             Dim picpath As String = CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath").ToString
             ' The image is only loaded to size the viewer. Disposing it right after releases the
             ' file, which Image.FromFile keeps open until then.
-            Dim bild1 As Image = Image.FromFile(picpath)
+            Dim bild1 As Image = Image.FromFile(picpath.Replace("\", IO.Path.DirectorySeparatorChar))
             frm.Height = MaximumInteger(bild1.Height, 720)
             frm.Width = MaximumInteger(bild1.Width, 960)
             bild1.Dispose()
@@ -221,7 +224,7 @@ Public Class frm_NoteCreationEdition
                     Try
                         ' The "/select," argument opens the containing folder with the file
                         ' highlighted rather than opening the file.
-                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p1.ToString))
+                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p1.ToString.Replace("\", IO.Path.DirectorySeparatorChar)))
                     Catch ex As Exception
                     End Try
                 End If
@@ -229,7 +232,7 @@ Public Class frm_NoteCreationEdition
                 If bs_Files.Count > 0 Then
                     Dim p2 As Object = CType(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath"), Object)
                     Try
-                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p2.ToString))
+                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p2.ToString.Replace("\", IO.Path.DirectorySeparatorChar)))
                     Catch ex As Exception
                     End Try
                 End If

@@ -15,17 +15,25 @@ Public Module Dialogs
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim answered As New HashSet(Of Form)
         Dim unexpected As Form = Nothing
+        Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 20}
         AddHandler timer.Tick, Sub()
                                    Dim top = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
                                    If top Is Nothing OrElse answered.Contains(top) Then Return
                                    answered.Add(top)
-                                   If pending.Count = 0 Then
-                                       unexpected = top
+                                   timer.Stop()
+                                   Try
+                                       If pending.Count = 0 Then
+                                           unexpected = top
+                                           top.Close()
+                                       Else
+                                           pending.Dequeue()(top)
+                                       End If
+                                   Catch ex As Exception
+                                       failure = If(failure, ex)
                                        top.Close()
-                                   Else
-                                       pending.Dequeue()(top)
-                                   End If
+                                   End Try
+                                   timer.Start()
                                End Sub
         Messages.Clear()
         timer.Start()
@@ -34,6 +42,7 @@ Public Module Dialogs
         Finally
             timer.Dispose()
         End Try
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
         Assert.True(unexpected Is Nothing, "unexpected dialog: " & If(unexpected Is Nothing, "", unexpected.Text & " " & MessageText(unexpected)))
         Assert.Empty(pending)
     End Sub
@@ -94,5 +103,12 @@ Public Module Mouse
         Dim menu = control.ContextMenuStrip
         GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {control})
         menu.Show(control, Point.Empty)
+    End Sub
+End Module
+
+Public Module Events
+    ''' <summary>Raises a control's event through its protected On... method, as Windows Forms does.</summary>
+    Public Sub Raise(control As Control, method As String, args As EventArgs)
+        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
     End Sub
 End Module
