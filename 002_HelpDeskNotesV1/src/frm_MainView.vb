@@ -49,14 +49,15 @@ Public Class frm_MainView
     End Sub
 
     ''' <summary>
-    ''' Under Mono the note list loses its relation while the form initializes, is not told when the
-    ''' category list gets its first row, and takes the note sort only while a category is selected,
-    ''' so it is pointed at the selected category here (EndInit rebuilds its list).
+    ''' Under Mono the note list loses its relation while the form initializes, and is not told when
+    ''' the category list gets its first row or loses its last, so it is pointed at the selected
+    ''' category here (EndInit rebuilds its list); it takes the note sort only while a category is
+    ''' selected.
     ''' </summary>
     Private Sub bs_Categorys_PositionChanged(sender As Object, e As EventArgs) Handles bs_Categorys.PositionChanged
+        bs_Categorys_Notes.DataMember = "rel_Cat_Note"
+        CType(bs_Categorys_Notes, ISupportInitialize).EndInit()
         If bs_Categorys.Position >= 0 Then
-            bs_Categorys_Notes.DataMember = "rel_Cat_Note"
-            CType(bs_Categorys_Notes, ISupportInitialize).EndInit()
             bs_Categorys_Notes.Sort = "NoteName" & " ASC"
         End If
     End Sub
