@@ -4,7 +4,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Runs a click that opens modal dialogs and answers each dialog, in order, once it shows. A
-''' dialog beyond the answers is closed and fails the test.
+''' dialog beyond the answers, or one whose answer fails, is disposed and fails the test.
 ''' </summary>
 Public Module Dialogs
 
@@ -25,13 +25,13 @@ Public Module Dialogs
                                    Try
                                        If pending.Count = 0 Then
                                            unexpected = top
-                                           top.Close()
+                                           top.Dispose()
                                        Else
                                            pending.Dequeue()(top)
                                        End If
                                    Catch ex As Exception
                                        failure = If(failure, ex)
-                                       top.Close()
+                                       top.Dispose()
                                    End Try
                                    timer.Start()
                                End Sub
