@@ -101,7 +101,7 @@ Public Module Mouse
     ''' <summary>Opens the control's context menu from the control, as a right-click does.</summary>
     Public Sub RightClick(control As Control)
         Dim menu = control.ContextMenuStrip
-        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {control})
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(menu, {control})
         menu.Show(control, Point.Empty)
     End Sub
 End Module
@@ -109,6 +109,6 @@ End Module
 Public Module Events
     ''' <summary>Raises a control's event through its protected On... method, as Windows Forms does.</summary>
     Public Sub Raise(control As Control, method As String, args As EventArgs)
-        control.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
     End Sub
 End Module
