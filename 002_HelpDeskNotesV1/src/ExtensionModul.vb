@@ -369,4 +369,16 @@ Module ExtensionModul
         Next
     End Sub
 
+    ''' <summary>
+    ''' Selects the current item again whenever the list box is refilled from its list, as Windows Forms
+    ''' does; Mono's list box keeps a selection then only when the list holds one item.
+    ''' </summary>
+    <System.Runtime.CompilerServices.Extension()> _
+    Public Sub KeepSelection(ByVal List As ListBox)
+        Dim Manager As CurrencyManager = CType(List.BindingContext(List.DataSource), CurrencyManager)
+        AddHandler Manager.ItemChanged, Sub(sender As Object, e As ItemChangedEventArgs)
+                                            If e.Index = -1 Then List.SelectedIndex = Manager.Position
+                                        End Sub
+    End Sub
+
 End Module

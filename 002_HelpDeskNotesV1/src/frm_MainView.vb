@@ -30,6 +30,8 @@ Public Class frm_MainView
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.UpdateStyles()
         Me.UseContextMenuStrips()
+        lstb_Categorys.KeepSelection()
+        lstb_Categorys_Notes.KeepSelection()
 
         'Read DB is Path is written, choose Path if not
         If My.Settings.db_rootPath = "" Then
@@ -51,14 +53,38 @@ Public Class frm_MainView
     ''' <summary>
     ''' Under Mono the note list loses its relation while the form initializes, and is not told when
     ''' the category list gets its first row or loses its last, so it is pointed at the selected
-    ''' category here (EndInit rebuilds its list); it takes the note sort only while a category is
-    ''' selected.
+    ''' category here (EndInit rebuilds its list). While a reset refills the category list, Mono
+    ''' raises PositionChanged once at -1 before it selects the first row; the note list waits for
+    ''' that row.
     ''' </summary>
     Private Sub bs_Categorys_PositionChanged(sender As Object, e As EventArgs) Handles bs_Categorys.PositionChanged
+        If bs_Categorys.Position < 0 AndAlso bs_Categorys.Count > 0 Then Return
         bs_Categorys_Notes.DataMember = "rel_Cat_Note"
         CType(bs_Categorys_Notes, ISupportInitialize).EndInit()
+        bs_Categorys_ListChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono rebuilds the note list without its sort whenever the selected category changes, also when
+    ''' it is deleted or edited; the sort is set again, and takes only while a category is selected.
+    ''' </summary>
+    Private Sub bs_Categorys_ListChanged(sender As Object, e As EventArgs) Handles bs_Categorys.ListChanged
         If bs_Categorys.Position >= 0 Then
             bs_Categorys_Notes.Sort = "NoteName" & " ASC"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono the lists do not follow an entry that the sort moves, and the note's heading and
+    ''' text do not show an edited note's new values; here they do, as on Windows.
+    ''' </summary>
+    Private Sub bs_ListChanged(sender As Object, e As ListChangedEventArgs) Handles bs_Categorys.ListChanged, bs_Categorys_Notes.ListChanged
+        Dim Source As BindingSource = CType(sender, BindingSource)
+        If e.ListChangedType = ListChangedType.ItemMoved AndAlso e.OldIndex = Source.Position Then
+            Source.Position = e.NewIndex
+            Source.CurrencyManager.Refresh()
+        ElseIf e.ListChangedType = ListChangedType.ItemChanged AndAlso e.NewIndex = Source.Position AndAlso Source Is bs_Categorys_Notes Then
+            Source.CurrencyManager.Refresh()
         End If
     End Sub
 

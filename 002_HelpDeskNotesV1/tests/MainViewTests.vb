@@ -25,20 +25,26 @@ Public Class MainViewTests
     <Fact>
     Public Sub ChangePath_LoadsTheChosenFolderOrKeepsTheOldOne()
         Dim main = Open()
-        Dim other = NewFolder("<ds_HelpDeskNotes><dt_Categorys><CategoryID>1</CategoryID><CategoryName>Other</CategoryName></dt_Categorys></ds_HelpDeskNotes>")
-        Dim old = Path.Combine(Path.GetDirectoryName(other), "hdn-old")
-        HelpDesk_Notes_V1.My.MySettings.Default.db_rootPath = old
+        Dim first = Folder
+        Dim empty = NewFolder()
+        HelpDesk_Notes_V1.My.MySettings.Default.db_rootPath = first
 
         Answer(Sub() main.tsmi_Change_Path.PerformClick(),
-               Fill(Of frm_ChoosePath)(Sub(d) Assert.Equal(old, d.txtb_choosenPath.Text), Function(d) d.btn_Cancel), Ok)
+               Fill(Of frm_ChoosePath)(Sub(d) Assert.Equal(first, d.txtb_choosenPath.Text), Function(d) d.btn_Cancel), Ok)
         Assert.StartsWith("No new Path was choosen, still using:", Messages(0))
-        Assert.Equal(old, Folder)
+        Assert.Equal(first, Folder)
 
         Answer(Sub() main.tsmi_Change_Path.PerformClick(),
-               Fill(Of frm_ChoosePath)(Sub(d) d.txtb_choosenPath.Text = other, Function(d) d.btn_Save), Ok)
-        Assert.Equal(other, Folder)
-        Assert.True(Directory.Exists(Path.Combine(other, "Additional", "Files")))
-        Assert.Equal({"Other"}, Shown(main.lstb_Categorys))
+               Fill(Of frm_ChoosePath)(Sub(d) d.txtb_choosenPath.Text = empty, Function(d) d.btn_Save), Ok)
+        Assert.Equal(empty, Folder)
+        Assert.True(Directory.Exists(Path.Combine(empty, "Additional", "Files")))
+        Assert.Empty(Shown(main.lstb_Categorys))
+
+        Answer(Sub() main.tsmi_Change_Path.PerformClick(),
+               Fill(Of frm_ChoosePath)(Sub(d) d.txtb_choosenPath.Text = first, Function(d) d.btn_Save), Ok)
+        Assert.Equal({"Accounts", "Printers"}, Shown(main.lstb_Categorys))
+        Assert.Equal(0, main.lstb_Categorys.SelectedIndex)
+        Assert.Equal({"Lock account", "Reset password"}, Shown(main.lstb_Categorys_Notes))
         main.Close()
     End Sub
 
@@ -109,7 +115,7 @@ Public Class MainViewTests
 
     <Fact>
     Public Sub Categories_AreAddedEditedAndDeletedWithTheirNotes()
-        Dim main = AllowEdit(Open())
+        Dim main = AllowEdit(Open(TwoCategories.Replace("</ds_HelpDeskNotes>", "<dt_Notes><NoteID>4</NoteID><NoteName>Clean heads</NoteName><CategoryID>1</CategoryID></dt_Notes></ds_HelpDeskNotes>")))
         Answer(Sub() main.tsmi_Add_Category.PerformClick(),
                Fill(Of frm_CategoryName)(Sub(d) d.txtb_CategoryName.Text = "Network", Function(d) d.btn_Save))
         Assert.Equal({"Accounts", "Network", "Printers"}, Names(Folder, "dt_Categorys", "CategoryName"))
@@ -126,10 +132,15 @@ Public Class MainViewTests
                                          End Sub, Function(d) d.btn_Save))
         Assert.Equal({"Accounts", "Network", "Printing"}, Names(Folder, "dt_Categorys", "CategoryName"))
 
+        main.lstb_Categorys.SelectedIndex = 1
+        Answer(Sub() main.tsmi_DeleteCategory.PerformClick())
+        Assert.Equal(1, main.lstb_Categorys.SelectedIndex)
+        Assert.Equal({"Clean heads", "Paper jam"}, Shown(main.lstb_Categorys_Notes))
+
         main.lstb_Categorys.SelectedIndex = 0
         Answer(Sub() main.tsmi_DeleteCategory.PerformClick())
-        Assert.Equal({"Network", "Printing"}, Names(Folder, "dt_Categorys", "CategoryName"))
-        Assert.Equal({"Paper jam"}, Names(Folder, "dt_Notes", "NoteName"))
+        Assert.Equal({"Printing"}, Names(Folder, "dt_Categorys", "CategoryName"))
+        Assert.Equal({"Clean heads", "Paper jam"}, Names(Folder, "dt_Notes", "NoteName"))
         main.Close()
     End Sub
 
@@ -160,12 +171,18 @@ Public Class MainViewTests
 
         main.lstb_Categorys_Notes.SelectedIndex = 1
         Answer(Sub() main.tsmi_Edit_Note.PerformClick(),
-               Fill(Of frm_NoteCreationEdition)(Sub(d) d.txtb_NoteName.Text = "Toner low", Function(d) d.btn_Save))
-        Assert.Equal({"Lock account", "Paper jam", "Reset password", "Toner low"}, Names(Folder, "dt_Notes", "NoteName"))
+               Fill(Of frm_NoteCreationEdition)(Sub(d) d.txtb_NoteName.Text = "Add toner", Function(d) d.btn_Save))
+        Assert.Equal({"Add toner", "Lock account", "Paper jam", "Reset password"}, Names(Folder, "dt_Notes", "NoteName"))
+        Assert.Equal({"Add toner", "Paper jam"}, Shown(main.lstb_Categorys_Notes))
+        Assert.Equal(0, main.lstb_Categorys_Notes.SelectedIndex)
+        Assert.Equal("Add toner", main.lbl_NoteName.Text)
+        Answer(Sub() main.tsmi_Edit_Note.PerformClick(),
+               Fill(Of frm_NoteCreationEdition)(Sub(d) d.rtb_NoteText.Text = "Shake it well.", Function(d) d.btn_Save))
+        Assert.Equal("Shake it well.", main.rtb_NoteText.Text)
 
-        main.lstb_Categorys_Notes.SelectedIndex = 0
+        main.lstb_Categorys_Notes.SelectedIndex = 1
         Answer(Sub() main.tsmi_Delete_Note.PerformClick())
-        Assert.Equal({"Lock account", "Reset password", "Toner low"}, Names(Folder, "dt_Notes", "NoteName"))
+        Assert.Equal({"Add toner", "Lock account", "Reset password"}, Names(Folder, "dt_Notes", "NoteName"))
 
         Answer(Sub() main.tsmi_Delete_Note.PerformClick())
         Answer(Sub() main.tsmi_Edit_Note.PerformClick(), Ok)
@@ -199,6 +216,21 @@ Public Class MainViewTests
         main.txtb_CategoryFilter.Text = ""
         main.txtb_NoteFilter.Text = ""
         Assert.Equal(2, main.lstb_Categorys.Items.Count)
+        Assert.Equal(0, main.lstb_Categorys.SelectedIndex)
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CategoryFilter_ThatMatchedNothing_ShowsEveryCategoryAgainWhenCleared()
+        Dim main = Open()
+        main.txtb_CategoryFilter.Text = "zz"
+        Assert.Empty(Shown(main.lstb_Categorys))
+        Assert.Empty(Shown(main.lstb_Categorys_Notes))
+        main.txtb_CategoryFilter.Text = ""
+        Assert.Equal({"Accounts", "Printers"}, Shown(main.lstb_Categorys))
+        Assert.Equal(0, main.lstb_Categorys.SelectedIndex)
+        Assert.Equal({"Lock account", "Reset password"}, Shown(main.lstb_Categorys_Notes))
+        Assert.Equal("Lock account", main.lbl_NoteName.Text)
         main.Close()
     End Sub
 

@@ -16,6 +16,7 @@ Public Class StartTests
         Dim main = Start()
         Answer(Sub() main.Show())
         Assert.Equal({"Accounts", "Printers"}, Shown(main.lstb_Categorys))
+        Assert.Equal(0, main.lstb_Categorys.SelectedIndex)
         Assert.Equal({"Lock account", "Reset password"}, Shown(main.lstb_Categorys_Notes))
         Assert.Equal("Disable it.", main.rtb_NoteText.Text)
         main.lstb_Categorys.SelectedIndex = 1
