@@ -75,16 +75,24 @@ Public Class frm_MainView
     End Sub
 
     ''' <summary>
-    ''' Under Mono the lists do not follow an entry that the sort moves, and the note's heading and
-    ''' text do not show an edited note's new values; here they do, as on Windows.
+    ''' Under Mono the lists do not follow an entry that the sort moves, the note's heading and text
+    ''' do not show an edited note's new values, and they keep the last note when the note list
+    ''' empties; here they do as on Windows. A saved new entry is moved to its place, then reported
+    ''' again as added, which moves Mono's position past it; the position goes back to it.
     ''' </summary>
     Private Sub bs_ListChanged(sender As Object, e As ListChangedEventArgs) Handles bs_Categorys.ListChanged, bs_Categorys_Notes.ListChanged
         Dim Source As BindingSource = CType(sender, BindingSource)
         If e.ListChangedType = ListChangedType.ItemMoved AndAlso e.OldIndex = Source.Position Then
             Source.Position = e.NewIndex
             Source.CurrencyManager.Refresh()
+        ElseIf e.ListChangedType = ListChangedType.ItemAdded AndAlso e.NewIndex = Source.Position - 1 AndAlso Not CType(Source(e.NewIndex), DataRowView).IsNew Then
+            Source.Position = e.NewIndex
         ElseIf e.ListChangedType = ListChangedType.ItemChanged AndAlso e.NewIndex = Source.Position AndAlso Source Is bs_Categorys_Notes Then
             Source.CurrencyManager.Refresh()
+        ElseIf Source.Count = 0 Then
+            For Each Bound As Binding In Source.CurrencyManager.Bindings
+                Bound.Control.Text = ""
+            Next
         End If
     End Sub
 

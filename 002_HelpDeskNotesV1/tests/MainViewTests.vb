@@ -119,6 +119,14 @@ Public Class MainViewTests
         Answer(Sub() main.tsmi_Add_Category.PerformClick(),
                Fill(Of frm_CategoryName)(Sub(d) d.txtb_CategoryName.Text = "Network", Function(d) d.btn_Save))
         Assert.Equal({"Accounts", "Network", "Printers"}, Names(Folder, "dt_Categorys", "CategoryName"))
+        Assert.Equal(1, main.lstb_Categorys.SelectedIndex)
+        Assert.Empty(Shown(main.lstb_Categorys_Notes))
+        Assert.Equal({"", ""}, {main.lbl_NoteName.Text, main.rtb_NoteText.Text})
+        Answer(Sub() main.tsmi_Add_Note.PerformClick(),
+               Fill(Of frm_NoteCreationEdition)(Sub(d) d.txtb_NoteName.Text = "Cabling", Function(d) d.btn_Save))
+        Dim saved = Written(Folder)
+        Assert.Equal(saved.Tables("dt_Categorys").Select("CategoryName = 'Network'").Single()("CategoryID"), saved.Tables("dt_Notes").Select("NoteName = 'Cabling'").Single()("CategoryID"))
+        Assert.Equal("Cabling", main.lbl_NoteName.Text)
 
         Answer(Sub() main.tsmi_Add_Category.PerformClick(),
                Fill(Of frm_CategoryName)(Sub(d) d.txtb_CategoryName.Text = "Dropped", Function(d) d.btn_Cancel))
