@@ -311,6 +311,8 @@ Module ExtensionModul
                 For Each f As String In Fname.Split(".")
                     NameList.Add(f)
                 Next
+                ' A name without a dot has no extension to drop.
+                If NameList.Count = 1 Then Return Fname
                 Fname = ""
                 For i As Integer = 0 To NameList.Count - 2
                     Fname = Fname & NameList.Item(i) & "."
@@ -321,7 +323,8 @@ Module ExtensionModul
 
     <System.Runtime.CompilerServices.Extension()> _
     Public Function getFileExtension(ByVal Value As String) As String
-        Return "."+Value.Split(".").Last
+        ' Empty when the file name has no dot; a dot in a folder name does not count.
+        Return IO.Path.GetExtension(Value.getFileName(True))
     End Function
 
     ''' <summary>

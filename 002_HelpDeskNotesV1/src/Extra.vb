@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 Public Class Extra
 
     <DllImport("kernel32.dll")> _
-    Private Overloads Shared Function SetProcessWorkingSetSize(ByVal hProcess As System.IntPtr, ByVal dwMinimumWorkingSetSize As Integer, ByVal dwMaximumWorkingSetSize As Integer) As Boolean
+    Private Overloads Shared Function SetProcessWorkingSetSize(ByVal hProcess As System.IntPtr, ByVal dwMinimumWorkingSetSize As IntPtr, ByVal dwMaximumWorkingSetSize As IntPtr) As Boolean
 
     End Function
 
@@ -21,7 +21,8 @@ Public Class Extra
             For Each c As Char In text
                 Dim a As Integer = AscW(c)
                 a = a + AscW(key(keycount))
-                If a > 255 Then
+                ' Only characters below 255 wrap, so that every character decrypts back.
+                If a > 255 AndAlso AscW(c) < 255 Then
                     a = a - 255
                 End If
                 binary = binary & ChrW(a)
@@ -137,14 +138,15 @@ Public Class Extra
 
     Public Shared Sub FormScreenShot(ByVal SenderForm As Form, ByVal Path As String)
         With SenderForm
-            Dim bmp As New Bitmap(.Width, .Height)
-            .DrawToBitmap(bmp, Rectangle.FromLTRB(0, 0, .Width, .Height))
-            bmp.Save(Path, System.Drawing.Imaging.ImageFormat.Bmp)
+            Using bmp As New Bitmap(.Width, .Height)
+                .DrawToBitmap(bmp, Rectangle.FromLTRB(0, 0, .Width, .Height))
+                bmp.Save(Path, System.Drawing.Imaging.ImageFormat.Bmp)
+            End Using
         End With
     End Sub
 
     Public Shared Function TimeForFiles() As String
-        Dim ReformatString As String = " " & Regex.Replace(Regex.Replace(DateTime.Now.ToString, ":", "-"), " ", "---")
+        Dim ReformatString As String = " " & Regex.Replace(Regex.Replace(DateTime.Now.ToString, "[:/]", "-"), " ", "---")
         Return ReformatString
     End Function
 
@@ -178,6 +180,7 @@ Public Class Extra
 
 
     Private _pageready As Boolean
+    Private PageWaiterHandler As WebBrowserDocumentCompletedEventHandler
     Private Property pageready As Boolean
         Get
             Return _pageready
@@ -189,7 +192,8 @@ Public Class Extra
 
     Public Sub WaitForPageLoad(ByVal Bro As System.Windows.Forms.WebBrowser)
 
-        AddHandler Bro.DocumentCompleted, Sub() PageWaiter(Bro)
+        PageWaiterHandler = Sub() PageWaiter(Bro)
+        AddHandler Bro.DocumentCompleted, PageWaiterHandler
 
         Do While Not pageready
             Application.DoEvents()
@@ -205,7 +209,7 @@ Public Class Extra
 
             pageready = True
 
-            RemoveHandler Bro.DocumentCompleted, Sub() PageWaiter(Bro)
+            RemoveHandler Bro.DocumentCompleted, PageWaiterHandler
 
         End If
 
@@ -220,7 +224,7 @@ Public Class Extra
             GC.Collect()
             GC.WaitForPendingFinalizers()
             If (Environment.OSVersion.Platform = PlatformID.Win32NT) Then
-                SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess().Handle, -1, -1)
+                SetProcessWorkingSetSize(System.Diagnostics.Process.GetCurrentProcess().Handle, New IntPtr(-1), New IntPtr(-1))
             End If
         Catch
         End Try

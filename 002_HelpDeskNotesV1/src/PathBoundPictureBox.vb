@@ -86,13 +86,19 @@ Partial Public Class PathBoundPictureBox
 
     Private Function PathToBitmap(VPath As String) As Image
         Dim img As Image = Nothing
-        ' Returns Nothing when the path is empty or no file exists, and then only the border is
-        ' painted.
+        ' Returns Nothing when the path is empty, no file exists or the file cannot be read as an
+        ' image, and then only the border is painted. The image is copied, as one read from a
+        ' stream needs that stream open as long as it is drawn.
         If VPath <> "" AndAlso System.IO.File.Exists(Path) Then
-            Using fs As New FileStream(Path, FileMode.Open, _
-                                                FileAccess.Read)
-                img = Image.FromStream(fs)
-            End Using
+            Try
+                Using fs As New FileStream(Path, FileMode.Open, _
+                                                    FileAccess.Read)
+                    Using loaded As Image = Image.FromStream(fs)
+                        img = New Bitmap(loaded)
+                    End Using
+                End Using
+            Catch ex As Exception
+            End Try
         End If
         Return img
     End Function

@@ -34,22 +34,32 @@ Public Class frm_DetailView
             Bitmap.Dispose()
             'Show Form in original Size
             ViewSingle.ShowDialog(Me)
+            ViewSingle.Dispose()
         Catch ex As Exception
         End Try
     End Sub
 
     'Open files marked at a Note in the Programm connected to the File Type
     Private Sub lstb_Files_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Files.DoubleClick
-        ' The count check keeps Current from being Nothing on an empty list.
+        ' The count check keeps Current from being Nothing on an empty list. A file that was moved
+        ' or has no program to open it is reported.
         If bs_Files.Count > 0 Then
-            Process.Start(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath").ToString)
+            Try
+                Process.Start(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath").ToString)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
     'Open links marked at a Note
     Private Sub lstb_Links_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Links.DoubleClick
         If bs_Links.Count > 0 Then
-            Process.Start(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL").ToString)
+            Try
+                Process.Start(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL").ToString)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 

@@ -97,7 +97,8 @@ Public Class frm_MainView
     End Sub
 
     Private Sub Form_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
-        If File.Exists(My.Settings.db_rootPath & "\working.txt") Then
+        ' Only the lock this window made is deleted, not one of another user.
+        If tsmi_AllowEdit.Text = "Disable Edit" AndAlso File.Exists(My.Settings.db_rootPath & "\working.txt") Then
             File.Delete(My.Settings.db_rootPath & "\working.txt")
         End If
         WriteDB()
@@ -149,8 +150,9 @@ Public Class frm_MainView
     End Sub
 
     Private Sub WriteDB()
-        ' Writes the whole dataset over the file. This happens only after a path was chosen or
-        ' edit was allowed in this session. Until then, every WriteDB call does nothing.
+        ' Writes the whole dataset over the file. This happens only while edit is allowed, or after
+        ' a path was chosen in this session and edit was not disabled since. Otherwise every
+        ' WriteDB call does nothing.
         If SaveorNot = True Then
             Ds_HelpDeskNotes.WriteXml(My.Settings.db_rootPath & "\hpdb.xml")
         End If
@@ -348,6 +350,7 @@ Public Class frm_MainView
             File.Delete(working_path)
             tsmi_Edit_Entrys.Visible = False
             tsmi_AllowEdit.Text = "Allow Edit"
+            SaveorNot = False
             ReadDB()
         End If
     End Sub

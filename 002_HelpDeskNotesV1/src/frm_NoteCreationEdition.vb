@@ -115,6 +115,7 @@ Public Class frm_NoteCreationEdition
             frm.Width = MaximumInteger(bild1.Width, 960)
             bild1.Dispose()
             frm.ShowDialog(Me)
+            frm.Dispose()
 
         Catch ex As Exception
         End Try
@@ -152,8 +153,13 @@ Public Class frm_NoteCreationEdition
     '-------------------------------ÖffnenDialog--------------------------------------------------
     Private Sub lstb_Files_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Files.DoubleClick
         If bs_Files.Count > 0 Then
-            ' Opens the file with its associated program. An empty list does nothing.
-            System.Diagnostics.Process.Start(CType(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath"), Object).ToString)
+            ' Opens the file with its associated program. An empty list does nothing, and a file
+            ' that was moved or has no program to open it is reported.
+            Try
+                System.Diagnostics.Process.Start(CType(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath"), Object).ToString)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -185,8 +191,12 @@ Public Class frm_NoteCreationEdition
     Private Sub lstb_Links_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Links.DoubleClick
         If bs_Links.Count > 0 Then
             ' Opens LinkURL through the shell, so web addresses go to the default browser. An
-            ' empty list does nothing.
-            System.Diagnostics.Process.Start(CType(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL"), Object).ToString)
+            ' empty list does nothing, and an address the shell cannot open is reported.
+            Try
+                System.Diagnostics.Process.Start(CType(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL"), Object).ToString)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
     '####################################################################################################################################################################################################

@@ -104,6 +104,11 @@ Public Class AttachmentTests
         Assert.Equal(Folder() & "\Additional\Files\report.txt", row("FilePath"))
         Assert.True(File.Exists(Path.Combine(Folder(), "Additional", "Files", "report.txt")))
         Assert.Equal("With file", Written(Folder()).Tables("dt_Notes").Select("NoteID = " & row("NoteID").ToString).Single()("NoteName"))
+
+        File.Delete(Path.Combine(Folder(), "Additional", "Files", "report.txt"))
+        Answer(Sub() main.tsmi_Edit_Note.PerformClick(),
+               Fill(Of frm_NoteCreationEdition)(Sub(d) Answer(Sub() Raise(d.lstb_Files, "OnDoubleClick", EventArgs.Empty), Ok), Function(d) d.btn_Cancel))
+        Assert.Single(Messages)
         main.Close()
     End Sub
 
@@ -122,6 +127,7 @@ Public Class AttachmentTests
                                                     Answer(Sub() d.btn_AddLink.PerformClick(),
                                                            Fill(Of frm_AddLink)(Sub(l) l.LinkNameTextBox.Text = "Dropped", Function(l) l.btn_Cancel))
                                                     Assert.Equal({"Portal"}, Shown(d.lstb_Links))
+                                                    Answer(Sub() Raise(d.lstb_Links, "OnDoubleClick", EventArgs.Empty), Ok)
                                                 End Sub, Function(d) d.btn_Save))
         Dim link = Written(Folder()).Tables("dt_Links").Select().Single()
         Assert.Equal("http://localhost/portal", link("LinkURL"))
@@ -212,7 +218,8 @@ Public Class HostProgramTests
     Public Sub ShowInFolder_SelectsTheStoredFileInExplorer()
         Dim record = Recording("explorer.exe")
         Dim folder = NewFolder(TwoCategories.Replace("</ds_HelpDeskNotes>",
-            "<dt_Files><FileID>1</FileID><FileName>Report</FileName><FilePath>C:\Docs\report.pdf</FilePath><NoteID>2</NoteID></dt_Files></ds_HelpDeskNotes>"))
+            "<dt_Files><FileID>1</FileID><FileName>Report</FileName><FilePath>C:\Docs\report.pdf</FilePath><NoteID>2</NoteID></dt_Files>" &
+            "<dt_Links><LinkID>1</LinkID><LinkName>Portal</LinkName><LinkURL>intranet/portal</LinkURL><NoteID>2</NoteID></dt_Links></ds_HelpDeskNotes>"))
         Dim main As New frm_MainView
         Answer(Sub() main.Show())
         Answer(Sub() main.btn_DetailView.PerformClick(),
@@ -220,6 +227,8 @@ Public Class HostProgramTests
                    Dim d = Assert.IsType(Of frm_DetailView)(f)
                    RightClick(d.lstb_Files)
                    d.tsmi_ShowFolder.PerformClick()
+                   Answer(Sub() Raise(d.lstb_Files, "OnDoubleClick", EventArgs.Empty), Ok)
+                   Answer(Sub() Raise(d.lstb_Links, "OnDoubleClick", EventArgs.Empty), Ok)
                    d.Close()
                End Sub)
         Assert.Equal("/select," & "C:\Docs\report.pdf".Replace("\", Path.DirectorySeparatorChar), Recorded(record))

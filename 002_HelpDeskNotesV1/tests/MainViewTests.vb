@@ -96,7 +96,7 @@ Public Class MainViewTests
         Assert.False(main.tsmi_Edit_Entrys.Visible)
         Assert.Equal("Allow Edit", main.tsmi_AllowEdit.Text)
         main.Close()
-        Assert.False(File.Exists(Path.Combine(Folder, "working.txt")))
+        Assert.True(File.Exists(Path.Combine(Folder, "working.txt")))
     End Sub
 
     <Fact>
@@ -111,6 +111,11 @@ Public Class MainViewTests
         IO.File.WriteAllText(Path.Combine(Folder, "hpdb.xml"), TwoCategories.Replace("Printers", "Changed elsewhere"))
         main.Close()
         Assert.Equal({"Accounts", "Printers"}, Names(Folder, "dt_Categorys", "CategoryName"))
+
+        main = AllowEdit(AllowEdit(Open()))
+        IO.File.WriteAllText(Path.Combine(Folder, "hpdb.xml"), TwoCategories.Replace("Printers", "Changed elsewhere"))
+        main.Close()
+        Assert.Equal({"Accounts", "Changed elsewhere"}, Names(Folder, "dt_Categorys", "CategoryName"))
     End Sub
 
     <Fact>
