@@ -286,11 +286,11 @@ Partial Public Class DKProgressbar
     Dim Opacity As Integer = MaxOpacity
     Dim OpacityStep As Integer = -2
     ''' <summary>
-    ''' System.Timers.Timer raises Elapsed on a thread-pool thread because no
-    ''' SynchronizingObject is set, so timAnimation_Tick does not run on the UI thread. The 99
-    ''' ms interval gives about ten repaints per second while the animation is on.
+    ''' The control is the timer's SynchronizingObject, so once its handle exists
+    ''' timAnimation_Tick runs on the UI thread, between paints. The 99 ms interval gives about
+    ''' ten repaints per second while the animation is on.
     ''' </summary>
-    WithEvents timAnimation As New System.Timers.Timer With {.Interval = 99, .Enabled = False}
+    WithEvents timAnimation As New System.Timers.Timer With {.Interval = 99, .Enabled = False, .SynchronizingObject = Me}
 
     ''' <summary>
     ''' The hatchbrush visibility on the bar.
@@ -358,6 +358,8 @@ Partial Public Class DKProgressbar
                 val = BarValueMaxVal - 1
             End If
             BarValueMinVal = val
+            ' A value below the new minimum is raised to it.
+            If BarValueVal < BarValueMinVal Then Value = BarValueMinVal
             Me.Invalidate()
         End Set
     End Property
@@ -377,6 +379,8 @@ Partial Public Class DKProgressbar
                 val = BarValueMinVal + 1
             End If
             BarValueMaxVal = val
+            ' A value above the new maximum is lowered to it.
+            If BarValueVal > BarValueMaxVal Then Value = BarValueMaxVal
             Invalidate()
         End Set
     End Property
@@ -1074,13 +1078,13 @@ Partial Public Class DKProgressbar
             ' value, for example "40 / 100 %".
             If LabelShowUpperValueVal Then
                 'Show the Maximum.
-                FinalLabelString = CType(CDec((Value - BarValueMinVal) / (BarValueMaxVal - BarValueMinVal)) * 100, Integer).ToString _
+                FinalLabelString = CType(CDec((Value - BarValueMinVal) / If(BarValueMaxVal = BarValueMinVal, 1, BarValueMaxVal - BarValueMinVal)) * 100, Integer).ToString _
                 & LabelTextDelimeterVal & "100" & LabelTextAdditionalVal
             Else
                 ' The percentage is the position within the range, (Value - Min) / (Max - Min)
                 ' * 100, not Value / Max. Converting to Integer rounds half to even: a value
                 ' of 25 in 0..200 gives 12.5 and shows "12 %".
-                FinalLabelString = CType(CDec((Value - BarValueMinVal) / (BarValueMaxVal - BarValueMinVal)) * 100, Integer).ToString & LabelTextAdditionalVal
+                FinalLabelString = CType(CDec((Value - BarValueMinVal) / If(BarValueMaxVal = BarValueMinVal, 1, BarValueMaxVal - BarValueMinVal)) * 100, Integer).ToString & LabelTextAdditionalVal
             End If
 
         ElseIf LabelTextVersionVal = LabelTextVersionEnum.Value Then
@@ -1189,7 +1193,8 @@ Partial Public Class DKProgressbar
         Dim BarRectangle As New System.Drawing.Rectangle(-1, -1, Me.Width + 1, Me.Height + 1)
 
         'Evaluate the size of the bar.
-        Dim BarSize As Decimal = New Decimal((Value - BarValueMinVal) / (BarValueMaxVal - BarValueMinVal))
+        ' Equal limits give an empty bar and 0 %, as the value then counts as at the minimum.
+        Dim BarSize As Decimal = New Decimal((Value - BarValueMinVal) / If(BarValueMaxVal = BarValueMinVal, 1, BarValueMaxVal - BarValueMinVal))
         ' The bar rectangle starts one pixel above and left of the control and is one pixel
         ' wider and taller, so a full bar covers the whole client area. Its width is scaled by
         ' the fill ratio, and Convert.ToInt32 rounds half to even. For example, a 152 px
@@ -1311,7 +1316,8 @@ Partial Public Class DKProgressbar
                 ' measured text and as tall as the control. With the default vertical mode
                 ' only the height matters: colour 1 is at the top and colour 2 at the bottom
                 ' of the control.
-                Dim LabelStringBrushGradient As New LinearGradientBrush(New Rectangle(0, 0, FinalLabelStringSize.Width, Me.Height), LabelColorGradient1Val, LabelColorGradient2Val, LabelColorGradientModeVal)
+                ' An empty text measures zero wide, which the brush does not take, so it is at least 1.
+                Dim LabelStringBrushGradient As New LinearGradientBrush(New Rectangle(0, 0, Math.Max(1, FinalLabelStringSize.Width), Me.Height), LabelColorGradient1Val, LabelColorGradient2Val, LabelColorGradientModeVal)
                 e.Graphics.DrawString(FinalLabelString, LabelTextFontVal, LabelStringBrushGradient, FinalLabelLocation, StringFormat.GenericTypographic)
                 LabelStringBrushGradient.Dispose()
 

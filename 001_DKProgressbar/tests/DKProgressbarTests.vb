@@ -41,6 +41,14 @@ Public Class DKProgressbarTests
         raised.Clear()
         bar.Value = 40
         Assert.Equal({"changed"}, raised)
+
+        raised.Clear()
+        bar.ValueMinimum = 60
+        Assert.Equal(60.0, bar.Value)
+        Assert.Equal({"changed", "min"}, raised)
+        bar.Value = 90
+        bar.ValueMaximum = 70
+        Assert.Equal(70.0, bar.Value)
     End Sub
 
     <Fact>
@@ -89,6 +97,9 @@ Public Class DKProgressbarTests
         Assert.Equal(Color.DarkRed.ToArgb, img.GetPixel(85, 10).ToArgb)
         Assert.Equal(Color.LightGray.ToArgb, img.GetPixel(65, 10).ToArgb)
         Assert.Equal(Color.LightGray.ToArgb, img.GetPixel(40, 0).ToArgb)
+
+        bar.ValueMaximum = 100
+        Assert.Equal(Color.LightGray.ToArgb, Render(bar).GetPixel(85, 10).ToArgb)
     End Sub
 
     ''' <summary>Each label is compared with the custom label holding the text it should show.</summary>
@@ -123,6 +134,11 @@ Public Class DKProgressbarTests
                                                         b.LabelTextVersion = LabelTextVersionEnum.Value
                                                         b.LabelTextVersion = LabelTextVersionEnum.Percent
                                                     End Sub)))
+        Assert.True(SameImage(shown(Sub(b) b.Value = 0), shown(Sub(b) b.ValueMaximum = 0)))
+        Assert.True(SameImage(custom(""), shown(Sub(b)
+                                                    b.LabelTextVersion = LabelTextVersionEnum.Custom
+                                                    b.LabelColorVersion = LabelColorVersionEnum.Gradient
+                                                End Sub)))
     End Sub
 
     <Fact>
