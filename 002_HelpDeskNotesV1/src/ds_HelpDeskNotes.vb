@@ -9,9 +9,9 @@ Public Class ds_HelpDeskNotes
         DataSetName = "ds_HelpDeskNotes"
         Dim categorys = AddTable(New DataTable("dt_Categorys"), "CategoryID", Nothing, Nothing, "CategoryName")
         Dim notes = AddTable(New DataTable("dt_Notes"), "NoteID", categorys, "rel_Cat_Note", "NoteName", "NoteText")
-        AddTable(New RowTable(Of dt_PicturesRow) With {.TableName = "dt_Pictures"}, "PictureID", notes, "rel_Note_Pic", "PictureName", "PicturePath")
-        AddTable(New RowTable(Of dt_FilesRow) With {.TableName = "dt_Files"}, "FileID", notes, "rel_Note_File", "FileName", "FilePath")
-        AddTable(New RowTable(Of dt_LinksRow) With {.TableName = "dt_Links"}, "LinkID", notes, "rel_Note_Link", "LinkName", "LinkURL")
+        AddTable(New DataTable("dt_Pictures"), "PictureID", notes, "rel_Note_Pic", "PictureName", "PicturePath")
+        AddTable(New DataTable("dt_Files"), "FileID", notes, "rel_Note_File", "FileName", "FilePath")
+        AddTable(New DataTable("dt_Links"), "LinkID", notes, "rel_Note_Link", "LinkName", "LinkURL")
     End Sub
 
     ''' <summary>
@@ -31,38 +31,4 @@ Public Class ds_HelpDeskNotes
         End If
         Return table
     End Function
-
-    ''' <summary>A table that hands out rows of the row class TRow.</summary>
-    Public Class RowTable(Of TRow As DataRow)
-        Inherits DataTable
-
-        Protected Overrides Function GetRowType() As Type
-            Return GetType(TRow)
-        End Function
-
-        Protected Overrides Function NewRowFromBuilder(builder As DataRowBuilder) As DataRow
-            Return CType(Activator.CreateInstance(GetType(TRow), builder), DataRow)
-        End Function
-    End Class
-
-    Public Class dt_PicturesRow
-        Inherits DataRow
-        Public Sub New(builder As DataRowBuilder)
-            MyBase.New(builder)
-        End Sub
-    End Class
-
-    Public Class dt_FilesRow
-        Inherits DataRow
-        Public Sub New(builder As DataRowBuilder)
-            MyBase.New(builder)
-        End Sub
-    End Class
-
-    Public Class dt_LinksRow
-        Inherits DataRow
-        Public Sub New(builder As DataRowBuilder)
-            MyBase.New(builder)
-        End Sub
-    End Class
 End Class

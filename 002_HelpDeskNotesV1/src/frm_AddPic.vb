@@ -125,7 +125,7 @@ Public Class frm_AddPic
 
     Private Sub cms_CopyPaste_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles cms_CopyPaste.Opening
         ' This records which control opened the menu, so Copy and Paste act on that text box.
-        LastTextField = CType(cms_CopyPaste.SourceControl, Control)
+        LastTextField = cms_CopyPaste.SourceControl
     End Sub
 
     Private Sub txtb_PicName_KeyDown(sender As Object, e As KeyEventArgs) Handles txtb_PicName.KeyDown

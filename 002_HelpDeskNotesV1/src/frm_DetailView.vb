@@ -26,7 +26,7 @@ Public Class frm_DetailView
             Dim ViewSingle As New frm_PicView
             ' The viewer gets the single current row view, not the whole list.
             ViewSingle.bs_Pictures.DataSource = bs_Pictures.Current
-            Dim Bitmap As Image = Image.FromFile(CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
+            Dim Bitmap As Image = Image.FromFile(CType(bs_Pictures.Current, DataRowView).Row("PicturePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
             ViewSingle.Height = Bitmap.Height.MaximumInteger(720)
             ViewSingle.Width = Bitmap.Width.MaximumInteger(960)
             ' Image.FromFile keeps the file locked until the image is disposed, so the bitmap is
@@ -45,7 +45,7 @@ Public Class frm_DetailView
         ' or has no program to open it is reported.
         If bs_Files.Count > 0 Then
             Try
-                Process.Start(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath").ToString)
+                Process.Start(CType(bs_Files.Current, DataRowView).Row("FilePath").ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -56,7 +56,7 @@ Public Class frm_DetailView
     Private Sub lstb_Links_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Links.DoubleClick
         If bs_Links.Count > 0 Then
             Try
-                Process.Start(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL").ToString)
+                Process.Start(CType(bs_Links.Current, DataRowView).Row("LinkURL").ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -102,20 +102,18 @@ Public Class frm_DetailView
         Select Case LastListBoxName
             Case "lstb_Pictures"
                 If bs_Pictures.Count > 0 Then
-                    Dim ComboPic = CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow).Item("PicturePath")
                     Try
                         ' The "/select," switch makes Explorer open the containing folder with the
                         ' item highlighted.
-                        Process.Start("explorer.exe", "/select," & ComboPic.ToString.Replace("\", IO.Path.DirectorySeparatorChar))
+                        Process.Start("explorer.exe", "/select," & CType(bs_Pictures.Current, DataRowView).Row("PicturePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If
                 'Files
             Case "lstb_Files"
                 If bs_Files.Count > 0 Then
-                    Dim ComboFile = CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow).Item("FilePath")
                     Try
-                        Process.Start("explorer.exe", "/select," & ComboFile.ToString.Replace("\", IO.Path.DirectorySeparatorChar))
+                        Process.Start("explorer.exe", "/select," & CType(bs_Files.Current, DataRowView).Row("FilePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If

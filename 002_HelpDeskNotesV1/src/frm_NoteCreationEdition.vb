@@ -107,7 +107,7 @@ Public Class frm_NoteCreationEdition
             frm.bs_Pictures.DataSource = bs_Pictures.Current
             ' The path comes from the selected row. If no picture is selected or the file cannot
             ' be read, the empty Catch means no viewer opens.
-            Dim picpath As String = CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath").ToString
+            Dim picpath As String = CType(bs_Pictures.Current, DataRowView).Row("PicturePath").ToString
             ' The image is only loaded to size the viewer. Disposing it right after releases the
             ' file, which Image.FromFile keeps open until then.
             Dim bild1 As Image = Image.FromFile(picpath.Replace("\", IO.Path.DirectorySeparatorChar))
@@ -156,7 +156,7 @@ Public Class frm_NoteCreationEdition
             ' Opens the file with its associated program. An empty list does nothing, and a file
             ' that was moved or has no program to open it is reported.
             Try
-                System.Diagnostics.Process.Start(CType(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath"), Object).ToString)
+                System.Diagnostics.Process.Start(CType(bs_Files.Current, DataRowView).Row("FilePath").ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -193,7 +193,7 @@ Public Class frm_NoteCreationEdition
             ' Opens LinkURL through the shell, so web addresses go to the default browser. An
             ' empty list does nothing, and an address the shell cannot open is reported.
             Try
-                System.Diagnostics.Process.Start(CType(CType(CType(bs_Links.Current, DataRowView).Row, ds_HelpDeskNotes.dt_LinksRow)("LinkURL"), Object).ToString)
+                System.Diagnostics.Process.Start(CType(bs_Links.Current, DataRowView).Row("LinkURL").ToString)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -230,19 +230,17 @@ Public Class frm_NoteCreationEdition
         Select Case LastListBoxName
             Case "lstb_Pictures"
                 If bs_Pictures.Count > 0 Then
-                    Dim p1 As Object = CType(CType(CType(bs_Pictures.Current, DataRowView).Row, ds_HelpDeskNotes.dt_PicturesRow)("PicturePath"), Object)
                     Try
                         ' The "/select," argument opens the containing folder with the file
                         ' highlighted rather than opening the file.
-                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p1.ToString.Replace("\", IO.Path.DirectorySeparatorChar)))
+                        System.Diagnostics.Process.Start("explorer.exe", "/select," & CType(bs_Pictures.Current, DataRowView).Row("PicturePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If
             Case "lstb_Files"
                 If bs_Files.Count > 0 Then
-                    Dim p2 As Object = CType(CType(CType(bs_Files.Current, DataRowView).Row, ds_HelpDeskNotes.dt_FilesRow)("FilePath"), Object)
                     Try
-                        System.Diagnostics.Process.Start("explorer.exe", "/select," & (p2.ToString.Replace("\", IO.Path.DirectorySeparatorChar)))
+                        System.Diagnostics.Process.Start("explorer.exe", "/select," & CType(bs_Files.Current, DataRowView).Row("FilePath").ToString.Replace("\", IO.Path.DirectorySeparatorChar))
                     Catch ex As Exception
                     End Try
                 End If

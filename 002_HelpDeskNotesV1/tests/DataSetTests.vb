@@ -13,9 +13,6 @@ Public Class DataSetTests
         Dim picture = ds.Tables("dt_Pictures").NewRow()
         picture("NoteID") = added("NoteID")
         ds.Tables("dt_Pictures").Rows.Add(picture)
-        Assert.IsType(Of ds_HelpDeskNotes.dt_PicturesRow)(picture)
-        Assert.IsType(Of ds_HelpDeskNotes.dt_FilesRow)(ds.Tables("dt_Files").NewRow())
-        Assert.IsType(Of ds_HelpDeskNotes.dt_LinksRow)(ds.Tables("dt_Links").NewRow())
 
         category.Delete()
         Assert.Equal(0, ds.Tables("dt_Notes").Select().Length)
