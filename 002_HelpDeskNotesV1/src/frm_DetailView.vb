@@ -14,11 +14,11 @@ Public Class frm_DetailView
     End Sub
 
     'Open the Image relating to the current Picture as a new Form.
-    Private Sub DDoubleClick(sender As Object, e As EventArgs) _
+    Private Sub lstb_Pictures_DoubleClick(sender As Object, e As EventArgs) _
         Handles lstb_Pictures.DoubleClick, PicturePathPathBoundPictureBox.DoubleClick
-        DClick()
+        ShowPicture()
     End Sub
-    Private Sub DClick()
+    Private Sub ShowPicture()
         ' An empty list, a missing file or a non-image path throws here and is swallowed, so no
         ' window opens.
         Try

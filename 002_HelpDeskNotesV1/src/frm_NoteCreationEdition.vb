@@ -98,10 +98,10 @@ Public Class frm_NoteCreationEdition
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
-    Private Sub DDoubleClick(sender As Object, e As EventArgs) Handles lstb_Pictures.DoubleClick, PathBoundPictureBox1.DoubleClick
-        DClick()
+    Private Sub lstb_Pictures_DoubleClick(sender As Object, e As EventArgs) Handles lstb_Pictures.DoubleClick, PathBoundPictureBox1.DoubleClick
+        ShowPicture()
     End Sub
-    Private Sub DClick()
+    Private Sub ShowPicture()
         Try
             Dim frm As New frm_PicView
             frm.bs_Pictures.DataSource = bs_Pictures.Current
