@@ -29,7 +29,7 @@ Partial Class frm_AddPic
         Me.ofd_Pictures = New System.Windows.Forms.OpenFileDialog()
         Me.Ds_HelpDeskNotes = New HelpDesk_Notes_V1.ds_HelpDeskNotes()
         Me.bs_Pictures = New System.Windows.Forms.BindingSource(Me.components)
-        Me.rtb_PicBinary = New System.Windows.Forms.RichTextBox()
+        Me.rtb_PicPath = New System.Windows.Forms.RichTextBox()
         Me.txtb_PicName = New System.Windows.Forms.TextBox()
         Me.cms_CopyPaste = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ctsmi_Copy = New System.Windows.Forms.ToolStripMenuItem()
@@ -77,16 +77,16 @@ Partial Class frm_AddPic
         Me.bs_Pictures.DataMember = "dt_Pictures"
         Me.bs_Pictures.DataSource = Me.Ds_HelpDeskNotes
         '
-        'rtb_PicBinary
+        'rtb_PicPath
         '
-        Me.rtb_PicBinary.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.rtb_PicBinary.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bs_Pictures, "PicturePath", True))
-        Me.rtb_PicBinary.Location = New System.Drawing.Point(5, 182)
-        Me.rtb_PicBinary.Name = "rtb_PicBinary"
-        Me.rtb_PicBinary.Size = New System.Drawing.Size(0, 0)
-        Me.rtb_PicBinary.TabIndex = 4
-        Me.rtb_PicBinary.TabStop = False
-        Me.rtb_PicBinary.Text = ""
+        Me.rtb_PicPath.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.rtb_PicPath.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bs_Pictures, "PicturePath", True))
+        Me.rtb_PicPath.Location = New System.Drawing.Point(5, 182)
+        Me.rtb_PicPath.Name = "rtb_PicPath"
+        Me.rtb_PicPath.Size = New System.Drawing.Size(0, 0)
+        Me.rtb_PicPath.TabIndex = 4
+        Me.rtb_PicPath.TabStop = False
+        Me.rtb_PicPath.Text = ""
         '
         'txtb_PicName
         '
@@ -155,7 +155,7 @@ Partial Class frm_AddPic
         Me.Controls.Add(Me.PathBoundPictureBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtb_PicName)
-        Me.Controls.Add(Me.rtb_PicBinary)
+        Me.Controls.Add(Me.rtb_PicPath)
         Me.Controls.Add(Me.btn_Cancel)
         Me.Controls.Add(Me.btn_Save)
         Me.DoubleBuffered = True
@@ -178,7 +178,7 @@ Partial Class frm_AddPic
     Friend WithEvents ofd_Pictures As System.Windows.Forms.OpenFileDialog
     Friend WithEvents Ds_HelpDeskNotes As HelpDesk_Notes_V1.ds_HelpDeskNotes
     Friend WithEvents bs_Pictures As System.Windows.Forms.BindingSource
-    Friend WithEvents rtb_PicBinary As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtb_PicPath As System.Windows.Forms.RichTextBox
     Friend WithEvents txtb_PicName As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cms_CopyPaste As System.Windows.Forms.ContextMenuStrip

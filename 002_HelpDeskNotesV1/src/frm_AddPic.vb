@@ -32,9 +32,9 @@ Public Class frm_AddPic
 
         'Überprüfe ob die Datei existiert
         '
-        rtb_PicBinary.Text = Path
+        rtb_PicPath.Text = Path
         '
-        PathBoundPictureBox1.PicturePath = rtb_PicBinary.Text
+        PathBoundPictureBox1.PicturePath = rtb_PicPath.Text
         '
         If txtb_PicName.Text = "" Then
             '
@@ -49,31 +49,31 @@ Public Class frm_AddPic
         '
         'Add the Picture into the Pictures folder and change the Path acc. to after the transfer
         '
-        Dim PicPath As String = My.MySettings.Default.db_rootPath & "\Additional\Pictures\" & getFileName(rtb_PicBinary.Text, True)
+        Dim PicPath As String = My.MySettings.Default.db_rootPath & "\Additional\Pictures\" & getFileName(rtb_PicPath.Text, True)
         ' Numbered names start at 2: if name.png is taken, the copy tries name(2).png, then
         ' name(3).png, up to the first free one.
-        Dim PicPath_Without_Ext As String = My.MySettings.Default.db_rootPath & "\Additional\Pictures\" & getFileName(rtb_PicBinary.Text, False)
-        ' rtb_PicBinary is bound to PicturePath, so the copied path must be in its text before
+        Dim PicPath_Without_Ext As String = My.MySettings.Default.db_rootPath & "\Additional\Pictures\" & getFileName(rtb_PicPath.Text, False)
+        ' rtb_PicPath is bound to PicturePath, so the copied path must be in its text before
         ' EndEdit for the record to store the new location.
         Dim i As Integer
         '
         If Not System.IO.File.Exists(PicPath) Then
             '
-            System.IO.File.Copy(rtb_PicBinary.Text, PicPath, True)
+            System.IO.File.Copy(rtb_PicPath.Text, PicPath, True)
             '
-            rtb_PicBinary.Text = PicPath
+            rtb_PicPath.Text = PicPath
             '
         Else
             '
             i = 2
             '
-            While System.IO.File.Exists(PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicBinary.Text)) = True
+            While System.IO.File.Exists(PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicPath.Text)) = True
                 i += 1
             End While
             '
-            System.IO.File.Copy(rtb_PicBinary.Text, PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicBinary.Text), True)
+            System.IO.File.Copy(rtb_PicPath.Text, PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicPath.Text), True)
             '
-            rtb_PicBinary.Text = PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicBinary.Text)
+            rtb_PicPath.Text = PicPath_Without_Ext & "(" & i & ")" & getFileExtension(rtb_PicPath.Text)
             '
         End If
         '

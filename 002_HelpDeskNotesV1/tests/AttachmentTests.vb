@@ -146,7 +146,7 @@ Public Class AttachmentTests
                Fill(Of frm_NoteCreationEdition)(Sub(d)
                                                     Answer(Sub() d.btn_AddPicture.PerformClick(),
                                                            Fill(Of frm_AddPic)(Sub(p)
-                                                                                   p.rtb_PicBinary.Text = source
+                                                                                   p.rtb_PicPath.Text = source
                                                                                    p.txtb_PicName.Text = "wide"
                                                                                End Sub, Function(p) p.btn_Save))
                                                 End Sub, Function(d) d.btn_Save))
